@@ -228,7 +228,7 @@ Public Class Form2
         Catch ex As Exception
             ' Matches the exact SQLite message text for the cpf UNIQUE violation. Any other
             ' wording gets the generic message.
-            If ex.Message = "constraint failed" & vbCrLf & "UNIQUE constraint failed: cadastro.cpf" Then
+            If ex.Message = "constraint failed" & vbLf & "UNIQUE constraint failed: cadastro.cpf" Then
                 MsgBox("CPF ja cadastrado no sistema")
             Else
                 MsgBox("Erro ao acessar o SQLite: " & ex.Message)

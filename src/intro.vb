@@ -3,7 +3,7 @@ Imports FireSharp.Response
 Imports FireSharp.Interfaces
 Imports System
 Public Class intro
-    Dim fcon As FirebaseConfig = New FirebaseConfig With {.AuthSecret = "YOUR_FIREBASE_SECRET", .BasePath = "https://water-db.example/"}
+    Dim fcon As FirebaseConfig = New FirebaseConfig With {.AuthSecret = "YOUR_FIREBASE_SECRET", .BasePath = My.Settings.BasePath}
     Dim client As IFirebaseClient
     Private Sub intro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try

@@ -3,7 +3,7 @@ Imports FireSharp.Config
 Imports FireSharp.Response
 Imports FireSharp.Interfaces
 Public Class pagamentos
-    Dim fcon As FirebaseConfig = New FirebaseConfig With {.AuthSecret = "YOUR_FIREBASE_SECRET", .BasePath = "https://water-db.example/"}
+    Dim fcon As FirebaseConfig = New FirebaseConfig With {.AuthSecret = "YOUR_FIREBASE_SECRET", .BasePath = My.Settings.BasePath}
     Dim client As IFirebaseClient
     Public nome_cliente = "belteto"
     Public valor_pix = 70

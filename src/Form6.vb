@@ -1,0 +1,24 @@
+Imports System.Data.SQLite
+
+Public Class Form6
+    ''' <summary>
+    ''' Mostra as leituras do cliente selecionado no Form1, uma linha por ano, da tabela com o
+    ''' nome do CPF.
+    ''' </summary>
+    Private Sub Form6_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.Text = "Relatorio - " & Form1.ListBox1.Text
+        DataGridView1.DataSource = Nothing
+        Try
+            Dim connection As SQLiteConnection = New SQLiteConnection()
+            connection.ConnectionString = Form1.dbpasta
+            connection.Open()
+            Dim adapter = New SQLiteDataAdapter("SELECT * FROM '" & Form1.Label5.Text.Replace("'", "''") & "' ORDER BY ano", connection)
+            Dim leituras As New DataTable
+            adapter.Fill(leituras)
+            connection.Close()
+            DataGridView1.DataSource = leituras
+        Catch ex As Exception
+            MsgBox("Erro ao acessar o SQLite: " & ex.Message)
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,3 @@
+Public Class picpayhowto
+
+End Class
