@@ -2,7 +2,7 @@ Imports System.Data.SQLite
 
 Public Class Form5
     ''' <summary>
-    ''' Fatura o cliente selecionado no Form1: o CPF mostrado no Form1 dá o nome da tabela.
+    ''' Bills the resident selected in Form1: the CPF that Form1 shows names the resident's table.
     ''' </summary>
     Private Sub Form5_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Label1.Text = Form1.ListBox1.Text
@@ -16,8 +16,8 @@ Public Class Form5
     End Sub
 
     ''' <summary>
-    ''' Grava a leitura no mês escolhido do ano atual e mostra o consumo contra o mês anterior;
-    ''' o mês anterior de janeiro é dezembro do ano passado.
+    ''' Files the reading under the chosen month of the current year and shows the consumption
+    ''' against the month before; the month before janeiro is dezembro of the year before.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If TextBox1.Text = "" Then

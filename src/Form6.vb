@@ -2,8 +2,8 @@ Imports System.Data.SQLite
 
 Public Class Form6
     ''' <summary>
-    ''' Mostra as leituras do cliente selecionado no Form1, uma linha por ano, da tabela com o
-    ''' nome do CPF.
+    ''' Shows the readings of the resident selected in Form1, one row a year, from the table named
+    ''' after the CPF.
     ''' </summary>
     Private Sub Form6_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Text = "Relatorio - " & Form1.ListBox1.Text

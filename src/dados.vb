@@ -1,6 +1,6 @@
 ''' <summary>
-''' Registro do cliente no banco de dados de pagamentos: ativado ("sim"/"s" pago, "nao"/"n" não)
-''' e divida, o valor devido.
+''' The resident copy's record in the payments database: ativado ("sim"/"s" paid, "nao"/"n" not)
+''' and divida, the amount owed.
 ''' </summary>
 Public Class dados
     Public Property ativado As String

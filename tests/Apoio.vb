@@ -33,16 +33,19 @@ Public MustInherit Class Apoio
 
     ''' <summary>
     ''' Runs acao and takes the steps, in order, on the dialogs that it opens. A message box that
-    ''' no step expects is answered OK and its text kept, so that no test hangs on one.
+    ''' no step expects is answered OK and its text kept; after 30 s the dialogs are closed, so
+    ''' that no test hangs.
     ''' </summary>
     Protected Sub Responder(acao As Action, ParamArray passos() As Passo)
         Dim fila As New Queue(Of Passo)(passos)
         Dim respondidas As New HashSet(Of Form)
         Dim relogio As New Timer With {.Interval = 50}
+        Dim limite = Now.AddSeconds(30)
         AddHandler relogio.Tick,
             Sub()
                 Dim ultimo = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible AndAlso Not respondidas.Contains(f))
                 If ultimo Is Nothing Then Return
+                If Now > limite Then ultimo.Close() : Return
                 Dim passo = If(fila.Count > 0 AndAlso fila.Peek().Pronto(ultimo), fila.Dequeue(),
                                If(ultimo.GetType().Name = "MessageBoxForm", Responde(DialogResult.OK), Nothing))
                 If passo Is Nothing Then Return

@@ -40,6 +40,7 @@ Public Class FaturamentoTests
     Public Sub Sem_leitura_ou_sem_tabela_nada_e_gravado()
         Morador("Ana Lima", "529.982.247-25")
         Faturar("maio=")
+        Assert.That(Sql("SELECT count(*) FROM '529.982.247-25'"), Iz.EqualTo(0))
         Sql("DROP TABLE '529.982.247-25'")
         Faturar("maio=10")
 
