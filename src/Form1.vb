@@ -63,44 +63,45 @@ Public Class Form1
     Sub carregadados()
         Try
             sConnectionString = dbpasta
-            Dim sqliteconnect As New SQLiteConnection(sConnectionString)
-            sqliteconnect.Open()
-            Dim Consulta As String
-            If ComboBox2.Text = "Nome" Then
-                Consulta = "Select * From Cadastro order by nome"
-                Dim cmd = New SQLiteDataAdapter(Consulta, sqliteconnect)
-                Dim ds = New DataSet("Northwind")
-                ' FillSchema loads the column types and key before the rows. SQLite integers
-                ' arrive as Int64, which is why the handlers read id with Field(Of Long).
-                cmd.FillSchema(ds, SchemaType.Source, "Cadastro")
-                cmd.Fill(ds, "Cadastro")
-                ListBox1.DataSource = ds.Tables("Cadastro")
-                ListBox1.DisplayMember = "nome"
-                ListBox1.ValueMember = "id"
+            Using sqliteconnect As New SQLiteConnection(sConnectionString)
+                sqliteconnect.Open()
+                Dim Consulta As String
+                If ComboBox2.Text = "Nome" Then
+                    Consulta = "Select * From Cadastro order by nome"
+                    Dim cmd = New SQLiteDataAdapter(Consulta, sqliteconnect)
+                    Dim ds = New DataSet("Northwind")
+                    ' FillSchema loads the column types and key before the rows. SQLite integers
+                    ' arrive as Int64, which is why the handlers read id with Field(Of Long).
+                    cmd.FillSchema(ds, SchemaType.Source, "Cadastro")
+                    cmd.Fill(ds, "Cadastro")
+                    ListBox1.DataSource = ds.Tables("Cadastro")
+                    ListBox1.DisplayMember = "nome"
+                    ListBox1.ValueMember = "id"
 
-                ' Both controls share one DataTable, so they share one currency position. Picking
-                ' a name in either control moves the other one too.
-                ComboBox1.DataSource = ds.Tables("Cadastro")
-                ComboBox1.DisplayMember = "nome"
-                ComboBox1.ValueMember = "id"
+                    ' Both controls share one DataTable, so they share one currency position. Picking
+                    ' a name in either control moves the other one too.
+                    ComboBox1.DataSource = ds.Tables("Cadastro")
+                    ComboBox1.DisplayMember = "nome"
+                    ComboBox1.ValueMember = "id"
 
-                sqliteconnect.Close()
-            ElseIf ComboBox2.Text = "Ordem de cadastro" Then
-                Consulta = "Select * From Cadastro order by id"
-                Dim cmd = New SQLiteDataAdapter(Consulta, sqliteconnect)
-                Dim ds = New DataSet("Northwind")
-                cmd.FillSchema(ds, SchemaType.Source, "Cadastro")
-                cmd.Fill(ds, "Cadastro")
-                ListBox1.DataSource = ds.Tables("Cadastro")
-                ListBox1.DisplayMember = "nome"
-                ListBox1.ValueMember = "id"
+                    sqliteconnect.Close()
+                ElseIf ComboBox2.Text = "Ordem de cadastro" Then
+                    Consulta = "Select * From Cadastro order by id"
+                    Dim cmd = New SQLiteDataAdapter(Consulta, sqliteconnect)
+                    Dim ds = New DataSet("Northwind")
+                    cmd.FillSchema(ds, SchemaType.Source, "Cadastro")
+                    cmd.Fill(ds, "Cadastro")
+                    ListBox1.DataSource = ds.Tables("Cadastro")
+                    ListBox1.DisplayMember = "nome"
+                    ListBox1.ValueMember = "id"
 
-                ComboBox1.DataSource = ds.Tables("Cadastro")
-                ComboBox1.DisplayMember = "nome"
-                ComboBox1.ValueMember = "id"
+                    ComboBox1.DataSource = ds.Tables("Cadastro")
+                    ComboBox1.DisplayMember = "nome"
+                    ComboBox1.ValueMember = "id"
 
-                sqliteconnect.Close()
-            End If
+                    sqliteconnect.Close()
+                End If
+            End Using
             Label11.Text = ListBox1.Items.Count
         Catch ex As Exception
             ' This matches only this exact localized message text. Any other wording falls through
@@ -213,7 +214,7 @@ Public Class Form1
     End Sub
 
     Private Sub AlterarDadosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlterarDadosToolStripMenuItem.Click
-        If id >= 0 Then
+        If id > 0 Then
             Form3.ShowDialog()
         Else
             MsgBox("Selecione um Cliente para alterar os dados")

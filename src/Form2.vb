@@ -163,12 +163,12 @@ Public Class Form2
         End If
     End Sub
     ''' <summary>
-    ''' Every 500 ms, keeps Button2 disabled until name, CPF and house number are all filled. The
-    ''' reading and month are not checked.
+    ''' Every 500 ms, keeps Button2 disabled until name and house number are filled and the CPF is
+    ''' valid. The reading and month are not checked.
     ''' </summary>
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
-        If TextBox1.Text.Length = 0 Or TextBox2.Text.Length = 0 Or TextBox3.Text.Length = 0 Then
+        If TextBox1.Text.Length = 0 Or TextBox2.Text.Length <> TextBox2.MaxLength Or TextBox3.Text.Length = 0 OrElse Not ValidaCPF(TextBox2.Text) Then
             Button2.BackColor = Color.Red
             Button2.Enabled = False
         Else
@@ -180,7 +180,7 @@ Public Class Form2
 
         e.Handled = Not (Char.IsDigit(e.KeyChar) Or e.KeyChar = "." Or Asc(e.KeyChar) = Keys.Back)
 
-        formatacpf(TextBox2)
+        If Asc(e.KeyChar) <> Keys.Back Then formatacpf(TextBox2)
     End Sub
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
 
@@ -188,38 +188,41 @@ Public Class Form2
             Dim anopassado = Now.Year - 1
 
             sConnectionString = Form1.dbpasta
-            Dim oConn As System.Data.SQLite.SQLiteConnection = New System.Data.SQLite.SQLiteConnection(sConnectionString)
-            oConn.Open()
+            Using oConn As System.Data.SQLite.SQLiteConnection = New System.Data.SQLite.SQLiteConnection(sConnectionString)
+                oConn.Open()
+                ' Until Commit, closing the connection undoes every statement below.
+                Dim transacao = oConn.BeginTransaction()
 
-            Dim oCmd As SQLiteCommand = oConn.CreateCommand()
+                Dim oCmd As SQLiteCommand = oConn.CreateCommand()
 
-            ' cpf is UNIQUE, so registering a repeated CPF fails on the next insert and is
-            ' reported in the Catch.
-            oCmd.CommandText = ("CREATE TABLE IF NOT EXISTS cadastro ('id' INTEGER, nome TEXT, cpf TEXT UNIQUE, numero_casa TEXT, PRIMARY KEY('id'))")
-            oCmd.ExecuteNonQuery()
-            oCmd.CommandText = ("INSERT INTO Cadastro(nome,cpf,numero_casa)  VALUES (@nome,@cpf,@numero_casa)")
-            oCmd.Parameters.AddWithValue("@nome", TextBox1.Text)
-            oCmd.Parameters.AddWithValue("@cpf", TextBox2.Text)
-            oCmd.Parameters.AddWithValue("@numero_casa", TextBox3.Text)
-            oCmd.ExecuteNonQuery()
-            ' Clears the parameters so the reused command does not carry @nome, @cpf and
-            ' @numero_casa into the next statements.
-            oCmd.Parameters.Clear()
-            'Criar tabela de relatorio mensal
-            oCmd.CommandText = ("CREATE TABLE if not exists '" & TextBox2.Text.Replace("'", "''") & "' ('ano' INTEGER,janeiro TEXT ,fevereiro TEXT,março TEXT,abril TEXT,maio TEXT,junho TEXT,julho TEXT,agosto TEXT,setembro TEXT,outubro TEXT,novembro TEXT,dezembro TEXT,PRIMARY KEY('ano'))")
-            oCmd.ExecuteNonQuery()
+                ' cpf is UNIQUE, so registering a repeated CPF fails on the next insert and is
+                ' reported in the Catch.
+                oCmd.CommandText = ("CREATE TABLE IF NOT EXISTS cadastro ('id' INTEGER, nome TEXT, cpf TEXT UNIQUE, numero_casa TEXT, PRIMARY KEY('id'))")
+                oCmd.ExecuteNonQuery()
+                oCmd.CommandText = ("INSERT INTO Cadastro(nome,cpf,numero_casa)  VALUES (@nome,@cpf,@numero_casa)")
+                oCmd.Parameters.AddWithValue("@nome", TextBox1.Text)
+                oCmd.Parameters.AddWithValue("@cpf", TextBox2.Text)
+                oCmd.Parameters.AddWithValue("@numero_casa", TextBox3.Text)
+                oCmd.ExecuteNonQuery()
+                ' Clears the parameters so the reused command does not carry @nome, @cpf and
+                ' @numero_casa into the next statements.
+                oCmd.Parameters.Clear()
+                'Criar tabela de relatorio mensal
+                oCmd.CommandText = ("CREATE TABLE if not exists '" & TextBox2.Text.Replace("'", "''") & "' ('ano' INTEGER,janeiro TEXT ,fevereiro TEXT,março TEXT,abril TEXT,maio TEXT,junho TEXT,julho TEXT,agosto TEXT,setembro TEXT,outubro TEXT,novembro TEXT,dezembro TEXT,PRIMARY KEY('ano'))")
+                oCmd.ExecuteNonQuery()
 
-            ' The month column comes from the ComboBox text and must match one of the column names
-            ' above. Each statement commits on its own, so if this insert fails, the cadastro row
-            ' stays.
-            oCmd.CommandText = ("INSERT INTO '" & TextBox2.Text.Replace("'", "''") & "' (ano,""" & ComboBox1.Text.Replace("""", """""") & """)  VALUES (@ano,@valor)")
-            ' The reading is filed under the current year, whichever month is selected.
-            oCmd.Parameters.AddWithValue("@ano", anoatual)
-            oCmd.Parameters.AddWithValue("@valor", TextBox4.Text)
-            oCmd.ExecuteNonQuery()
+                ' The month column comes from the ComboBox text and must match one of the column names
+                ' above. If this insert fails, the cadastro row is undone with it.
+                oCmd.CommandText = ("INSERT INTO '" & TextBox2.Text.Replace("'", "''") & "' (ano,""" & ComboBox1.Text.Replace("""", """""") & """)  VALUES (@ano,@valor)")
+                ' A month after the current one is a reading of the year before.
+                oCmd.Parameters.AddWithValue("@ano", If(ComboBox1.Items.IndexOf(ComboBox1.Text) >= Now.Month, anopassado, anoatual))
+                oCmd.Parameters.AddWithValue("@valor", TextBox4.Text)
+                oCmd.ExecuteNonQuery()
+                transacao.Commit()
 
-            oCmd.Dispose()
-            oConn.Close()
+                oCmd.Dispose()
+                oConn.Close()
+            End Using
 
             TextBox1.Text = String.Empty
             TextBox2.Text = String.Empty
@@ -249,8 +252,8 @@ Public Class Form2
         TextBox1.Text = sFormatado
         TextBox1.SelectionStart = TextBox1.TextLength
         If TextBox1.Text.StartsWith(" ") Then TextBox1.Text = ""
-        ' A double space is undone by dropping the last character typed.
-        If TextBox1.Text.Contains("  ") Then TextBox1.Text = TextBox1.Text.Remove(TextBox1.Text.Length - 1)
+        ' A double space is undone by dropping one of its two spaces.
+        If TextBox1.Text.Contains("  ") Then TextBox1.Text = TextBox1.Text.Replace("  ", " ")
     End Sub
 
     Private Sub TextBox3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox3.KeyPress

@@ -57,28 +57,30 @@ Public Class Form3
     End Sub
     Private Sub buscaregistro(id As Integer)
         Try
-            Dim connection As SQLiteConnection = New SQLiteConnection()
-            ' Define o caminho do arquivo de banco de dados SQLite 
-            connection.ConnectionString = Form1.dbpasta
+            Using connection As SQLiteConnection = New SQLiteConnection()
+                ' Define o caminho do arquivo de banco de dados SQLite 
+                connection.ConnectionString = Form1.dbpasta
 
-            ' Abre a conexão com o SQLite
-            connection.Open()
+                ' Abre a conexão com o SQLite
+                connection.Open()
 
-            ' Cria um comando para executar uma consulta
-            Dim command As SQLiteCommand = connection.CreateCommand()
-            command.CommandText = "SELECT * FROM cadastro WHERE id = " & id
-            ' Executa a consulta
-            Dim reader As SQLiteDataReader = command.ExecuteReader()
-            ' Lê os resultados da consulta
-            While reader.Read()
-                TextBox1.Text = reader("nome")
-                TextBox2.Text = reader("cpf")
-                TextBox3.Text = reader("numero_casa")
+                ' Cria um comando para executar uma consulta
+                Dim command As SQLiteCommand = connection.CreateCommand()
+                command.CommandText = "SELECT * FROM cadastro WHERE id = " & id
+                ' Executa a consulta
+                Dim reader As SQLiteDataReader = command.ExecuteReader()
+                ' Lê os resultados da consulta
+                While reader.Read()
+                    TextBox1.Text = reader("nome")
+                    TextBox2.Text = reader("cpf")
+                    TextBox3.Text = reader("numero_casa")
 
-            End While
-            ' Fecha o comando e a conexão com o SQLite
-            command.Dispose()
-            connection.Close()
+                End While
+                ' Fecha o comando e a conexão com o SQLite
+                reader.Close()
+                command.Dispose()
+                connection.Close()
+            End Using
         Catch ex As Exception
             ' Exibe uma mensagem de erro se ocorrer alguma exceção
             MsgBox("Erro ao acessar o SQLite: " & ex.Message)
@@ -147,40 +149,48 @@ Public Class Form3
         End If
     End Function
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        ' A new CPF names the billing table, so it must be valid before it is saved.
+        If TextBox2.Text <> Form1.Label5.Text AndAlso (TextBox2.Text.Length <> TextBox2.MaxLength OrElse Not ValidaCPF(TextBox2.Text)) Then
+            MsgBox("CPF invalido, verifique o numero e digite novamente")
+            Exit Sub
+        End If
         Dim resposta = MessageBox.Show("Tem certeza que quer alterar os dados?", "Tem certeza?", MessageBoxButtons.YesNo)
         If resposta = DialogResult.No Then
             Exit Sub
         ElseIf resposta = DialogResult.Yes Then
             Try
-                Dim connection As SQLiteConnection = New SQLiteConnection()
-                ' Define o caminho do arquivo de banco de dados SQLite 
-                connection.ConnectionString = Form1.dbpasta
+                Using connection As SQLiteConnection = New SQLiteConnection()
+                    ' Define o caminho do arquivo de banco de dados SQLite 
+                    connection.ConnectionString = Form1.dbpasta
 
-                ' Abre a conexão com o SQLite
-                connection.Open()
+                    ' Abre a conexão com o SQLite
+                    connection.Open()
+                    ' The UPDATE and the rename stand or fall together: until Commit, closing the
+                    ' connection undoes both.
+                    Dim transacao = connection.BeginTransaction()
 
-                ' Cria um comando para executar uma consulta
-                Dim command As SQLiteCommand = connection.CreateCommand()
-                command.CommandText = "UPDATE Cadastro SET nome = @nome, cpf =  @cpf, numero_casa =  @numero_casa WHERE id = @id"
-                command.Parameters.AddWithValue("@nome", TextBox1.Text)
-                command.Parameters.AddWithValue("@cpf", TextBox2.Text)
-                command.Parameters.AddWithValue("@numero_casa", TextBox3.Text)
-                command.Parameters.AddWithValue("@id", codigo)
-                command.ExecuteNonQuery()
-
-                ' Each resident's billing table is named after the CPF, so the table is renamed
-                ' only when the CPF differs from Form1.Label5.Text.
-                If TextBox2.Text <> Form1.Label5.Text Then
-                    command.Parameters.Clear()
-                    ' The UPDATE has already run by this point. If the rename throws, the row
-                    ' keeps the new CPF while the table keeps the old name.
-                    command.CommandText = "ALTER TABLE '" & Form1.Label5.Text.Replace("'", "''") & "' RENAME TO '" & TextBox2.Text.Replace("'", "''") & "'"
+                    ' Cria um comando para executar uma consulta
+                    Dim command As SQLiteCommand = connection.CreateCommand()
+                    command.CommandText = "UPDATE Cadastro SET nome = @nome, cpf =  @cpf, numero_casa =  @numero_casa WHERE id = @id"
+                    command.Parameters.AddWithValue("@nome", TextBox1.Text)
+                    command.Parameters.AddWithValue("@cpf", TextBox2.Text)
+                    command.Parameters.AddWithValue("@numero_casa", TextBox3.Text)
+                    command.Parameters.AddWithValue("@id", codigo)
                     command.ExecuteNonQuery()
-                End If
 
-                ' Fecha o comando e a conexão com o SQLite
-                command.Dispose()
-                connection.Close()
+                    ' Each resident's billing table is named after the CPF, so the table is renamed
+                    ' only when the CPF differs from Form1.Label5.Text.
+                    If TextBox2.Text <> Form1.Label5.Text Then
+                        command.Parameters.Clear()
+                        command.CommandText = "ALTER TABLE '" & Form1.Label5.Text.Replace("'", "''") & "' RENAME TO '" & TextBox2.Text.Replace("'", "''") & "'"
+                        command.ExecuteNonQuery()
+                    End If
+                    transacao.Commit()
+
+                    ' Fecha o comando e a conexão com o SQLite
+                    command.Dispose()
+                    connection.Close()
+                End Using
                 MsgBox("Dados alterados com sucesso.")
                 ' Refreshes the main form before this dialog closes.
                 Form1.carregadados()
@@ -197,7 +207,7 @@ Public Class Form3
         e.Handled = Not (Char.IsDigit(e.KeyChar) Or
         e.KeyChar = "." Or
         Asc(e.KeyChar) = Keys.Back)
-        formatacpf(TextBox2)
+        If Asc(e.KeyChar) <> Keys.Back Then formatacpf(TextBox2)
     End Sub
     Private Sub TextBox2_Leave(sender As Object, e As EventArgs) Handles TextBox2.Leave
         If TextBox2.Text <> "" Then
@@ -225,9 +235,9 @@ Public Class Form3
         If TextBox1.Text.StartsWith(" ") Then
             TextBox1.Text = ""
         End If
-        ' A double space is removed by dropping the last character.
+        ' A double space is removed by dropping one of its two spaces.
         If TextBox1.Text.Contains("  ") Then
-            TextBox1.Text = TextBox1.Text.Remove(TextBox1.Text.Length - 1)
+            TextBox1.Text = TextBox1.Text.Replace("  ", " ")
         End If
     End Sub
 

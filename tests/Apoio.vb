@@ -95,12 +95,13 @@ Public MustInherit Class Apoio
         alvo.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(alvo, {If(args, EventArgs.Empty)})
     End Sub
 
-    ''' <summary>Types each character as a key press: the form's KeyPress handler runs first.</summary>
+    ''' <summary>Types each character as a key press: the form's KeyPress handler runs first; ControlChars.Back erases the last one.</summary>
     Protected Shared Sub Teclar(caixa As TextBox, texto As String)
         For Each tecla In texto
             Dim args As New KeyPressEventArgs(tecla)
             Evento(caixa, "OnKeyPress", args)
-            If Not args.Handled Then caixa.AppendText(tecla)
+            If args.Handled Then Continue For
+            If tecla = ControlChars.Back Then caixa.Text = caixa.Text.Remove(caixa.TextLength - 1) Else caixa.AppendText(tecla)
         Next
     End Sub
 

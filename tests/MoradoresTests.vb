@@ -41,8 +41,9 @@ Public Class MoradoresTests
         Assert.That(Mensagens.Last, Iz.EqualTo("O cadastro foi concluido com sucesso!"))
         Assert.That(Forms.Form1.ListBox1.GetItemText(Forms.Form1.ListBox1.Items(0)), Iz.EqualTo("Jose Batista"))
         Assert.That(Sql("SELECT cpf || '/' || numero_casa FROM cadastro"), Iz.EqualTo("529.982.247-25/12"))
+        ' In janeiro the month before is dezembro of the year before.
         Dim mespassado = Forms.Form2.ComboBox1.Items((Now.Month + 10) Mod 12)
-        Assert.That(Sql("SELECT """ & mespassado & """ FROM '529.982.247-25' WHERE ano = @p0", Now.Year), Iz.EqualTo("340"))
+        Assert.That(Sql("SELECT """ & mespassado & """ FROM '529.982.247-25' WHERE ano = @p0", If(Now.Month = 1, Now.Year - 1, Now.Year)), Iz.EqualTo("340"))
     End Sub
 
     <Test>
@@ -74,6 +75,31 @@ Public Class MoradoresTests
         Assert.That(Sql("SELECT count(*) FROM sqlite_master WHERE name = '111.444.777-35'"), Iz.EqualTo(1))
     End Sub
 
+    <Test>
+    Public Sub Alterar_recusa_CPF_invalido_e_desfaz_o_que_a_tabela_impede()
+        Morador("Ana Lima", "529.982.247-25")
+        Sql("CREATE TABLE '111.444.777-35' (ano INTEGER)")
+        Responder(Sub() AbrirForm1("Ana Lima").AlterarDadosToolStripMenuItem.PerformClick(),
+            Em(Of Gerenciador_de_agua.Form3)(
+                Sub(alterar)
+                    alterar.TextBox2.Text = "111.444.777-36"
+                    alterar.Button1.PerformClick()
+                End Sub),
+            Responde(DialogResult.OK),
+            Em(Of Gerenciador_de_agua.Form3)(
+                Sub(alterar)
+                    Teclar(alterar.TextBox2, New String(ControlChars.Back, 14) & "11144477735")
+                    alterar.Button1.PerformClick()
+                End Sub),
+            Responde(DialogResult.Yes),
+            Responde(DialogResult.OK),
+            Em(Of Gerenciador_de_agua.Form3)(Sub(alterar) alterar.Close()))
+
+        Assert.That(Mensagens, Iz.EqualTo({"CPF invalido, verifique o numero e digite novamente", "Tem certeza que quer alterar os dados?", "Erro ao acessar o SQLite: SQL logic error" & vbLf & "there is already another table or index with this name: 111.444.777-35"}))
+        Assert.That(Sql("SELECT cpf FROM cadastro"), Iz.EqualTo("529.982.247-25"))
+        Assert.That(Sql("SELECT count(*) FROM sqlite_master WHERE name = '529.982.247-25'"), Iz.EqualTo(1))
+    End Sub
+
     <TestCase("12345", 0)>
     <TestCase("54321", 1)>
     Public Sub Excluir_so_com_o_codigo_12345(codigo As String, restantes As Integer)
@@ -94,6 +120,8 @@ Public Class MoradoresTests
         cadastro.Show()
         Teclar(cadastro.TextBox2, "123a45678909")
         Assert.That(cadastro.TextBox2.Text, Iz.EqualTo("123.456.789-09"))
+        Teclar(cadastro.TextBox2, New String(ControlChars.Back, 14))
+        Assert.That(cadastro.TextBox2.Text, Iz.Empty)
 
         For Each cpf In {"123.456.789-09", "123.456.789-08", "123.456.789"}
             cadastro.TextBox2.Text = cpf
