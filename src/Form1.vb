@@ -117,8 +117,8 @@ Public Class Form1
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
-        Dim strPath As String = Nothing
-        ' This local casa hides the public field, so the field is not updated here.
+        Dim cpf As String = Nothing
+        ' The locals cpf and casa hide the public fields, so the fields are not updated here.
         Dim casa As String = Nothing
         Dim row As DataRow = Nothing
 
@@ -128,11 +128,11 @@ Public Class Form1
             row = DirectCast(DirectCast(Me.BindingContext(ComboBox1.DataSource).Current, DataRowView).Row, DataRow)
             ' Assigning the Long to the Integer field throws OverflowException above 2147483647.
             id = row.Field(Of Long)("id")
-            strPath = row.Field(Of String)("cpf")
+            cpf = row.Field(Of String)("cpf")
             casa = row.Field(Of String)("numero_casa")
         End If
         Label7.Text = id
-        Label5.Text = strPath
+        Label5.Text = cpf
         Label6.Text = casa
 
     End Sub
@@ -183,14 +183,14 @@ Public Class Form1
     Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox1.SelectedIndexChanged
         Dim casa As String = Nothing
         Dim row As DataRow = Nothing
-        Dim strPath As String = Nothing
+        Dim cpf As String = Nothing
         If Me.BindingContext(ListBox1.DataSource).Current IsNot Nothing Then
             row = DirectCast(DirectCast(Me.BindingContext(ListBox1.DataSource).Current, DataRowView).Row, DataRow)
-            strPath = row.Field(Of String)("cpf")
+            cpf = row.Field(Of String)("cpf")
             id = row.Field(Of Long)("id")
             casa = row.Field(Of String)("numero_casa")
         End If
-        Label5.Text = strPath
+        Label5.Text = cpf
         Label7.Text = id
         Label6.Text = casa
     End Sub
