@@ -125,7 +125,7 @@ Public Class Form1
         ' When there is no current row, Label7 keeps showing the previous id while the CPF and
         ' house labels go blank.
         If Me.BindingContext(ComboBox1.DataSource).Current IsNot Nothing Then
-            row = DirectCast(DirectCast(Me.BindingContext(ComboBox1.DataSource).Current, DataRowView).Row, DataRow)
+            row = DirectCast(Me.BindingContext(ComboBox1.DataSource).Current, DataRowView).Row
             ' Assigning the Long to the Integer field throws OverflowException above 2147483647.
             id = row.Field(Of Long)("id")
             cpf = row.Field(Of String)("cpf")
@@ -185,7 +185,7 @@ Public Class Form1
         Dim row As DataRow = Nothing
         Dim cpf As String = Nothing
         If Me.BindingContext(ListBox1.DataSource).Current IsNot Nothing Then
-            row = DirectCast(DirectCast(Me.BindingContext(ListBox1.DataSource).Current, DataRowView).Row, DataRow)
+            row = DirectCast(Me.BindingContext(ListBox1.DataSource).Current, DataRowView).Row
             cpf = row.Field(Of String)("cpf")
             id = row.Field(Of Long)("id")
             casa = row.Field(Of String)("numero_casa")
