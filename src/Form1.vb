@@ -69,7 +69,7 @@ Public Class Form1
                 If ComboBox2.Text = "Nome" Then
                     Consulta = "Select * From Cadastro order by nome"
                     Dim cmd = New SQLiteDataAdapter(Consulta, sqliteconnect)
-                    Dim ds = New DataSet("Northwind")
+                    Dim ds = New DataSet("Cadastro")
                     ' FillSchema loads the column types and key before the rows. SQLite integers
                     ' arrive as Int64, which is why the handlers read id with Field(Of Long).
                     cmd.FillSchema(ds, SchemaType.Source, "Cadastro")
@@ -88,7 +88,7 @@ Public Class Form1
                 ElseIf ComboBox2.Text = "Ordem de cadastro" Then
                     Consulta = "Select * From Cadastro order by id"
                     Dim cmd = New SQLiteDataAdapter(Consulta, sqliteconnect)
-                    Dim ds = New DataSet("Northwind")
+                    Dim ds = New DataSet("Cadastro")
                     cmd.FillSchema(ds, SchemaType.Source, "Cadastro")
                     cmd.Fill(ds, "Cadastro")
                     ListBox1.DataSource = ds.Tables("Cadastro")
