@@ -190,37 +190,38 @@ Public Class Form2
             sConnectionString = Form1.dbpasta
             Using oConn As System.Data.SQLite.SQLiteConnection = New System.Data.SQLite.SQLiteConnection(sConnectionString)
                 oConn.Open()
-                ' Until Commit, closing the connection undoes every statement below.
-                Dim transacao = oConn.BeginTransaction()
+                ' Until Commit, leaving this Using undoes every statement below.
+                Using transacao = oConn.BeginTransaction()
 
-                Dim oCmd As SQLiteCommand = oConn.CreateCommand()
+                    Dim oCmd As SQLiteCommand = oConn.CreateCommand()
 
-                ' cpf is UNIQUE, so registering a repeated CPF fails on the next insert and is
-                ' reported in the Catch.
-                oCmd.CommandText = ("CREATE TABLE IF NOT EXISTS cadastro ('id' INTEGER, nome TEXT, cpf TEXT UNIQUE, numero_casa TEXT, PRIMARY KEY('id'))")
-                oCmd.ExecuteNonQuery()
-                oCmd.CommandText = ("INSERT INTO Cadastro(nome,cpf,numero_casa)  VALUES (@nome,@cpf,@numero_casa)")
-                oCmd.Parameters.AddWithValue("@nome", TextBox1.Text)
-                oCmd.Parameters.AddWithValue("@cpf", TextBox2.Text)
-                oCmd.Parameters.AddWithValue("@numero_casa", TextBox3.Text)
-                oCmd.ExecuteNonQuery()
-                ' Clears the parameters so the reused command does not carry @nome, @cpf and
-                ' @numero_casa into the next statements.
-                oCmd.Parameters.Clear()
-                'Criar tabela de relatorio mensal
-                oCmd.CommandText = ("CREATE TABLE if not exists '" & TextBox2.Text.Replace("'", "''") & "' ('ano' INTEGER,janeiro TEXT ,fevereiro TEXT,março TEXT,abril TEXT,maio TEXT,junho TEXT,julho TEXT,agosto TEXT,setembro TEXT,outubro TEXT,novembro TEXT,dezembro TEXT,PRIMARY KEY('ano'))")
-                oCmd.ExecuteNonQuery()
+                    ' cpf is UNIQUE, so registering a repeated CPF fails on the next insert and is
+                    ' reported in the Catch.
+                    oCmd.CommandText = ("CREATE TABLE IF NOT EXISTS cadastro ('id' INTEGER, nome TEXT, cpf TEXT UNIQUE, numero_casa TEXT, PRIMARY KEY('id'))")
+                    oCmd.ExecuteNonQuery()
+                    oCmd.CommandText = ("INSERT INTO Cadastro(nome,cpf,numero_casa)  VALUES (@nome,@cpf,@numero_casa)")
+                    oCmd.Parameters.AddWithValue("@nome", TextBox1.Text)
+                    oCmd.Parameters.AddWithValue("@cpf", TextBox2.Text)
+                    oCmd.Parameters.AddWithValue("@numero_casa", TextBox3.Text)
+                    oCmd.ExecuteNonQuery()
+                    ' Clears the parameters so the reused command does not carry @nome, @cpf and
+                    ' @numero_casa into the next statements.
+                    oCmd.Parameters.Clear()
+                    'Criar tabela de relatorio mensal
+                    oCmd.CommandText = ("CREATE TABLE if not exists '" & TextBox2.Text.Replace("'", "''") & "' ('ano' INTEGER,janeiro TEXT ,fevereiro TEXT,março TEXT,abril TEXT,maio TEXT,junho TEXT,julho TEXT,agosto TEXT,setembro TEXT,outubro TEXT,novembro TEXT,dezembro TEXT,PRIMARY KEY('ano'))")
+                    oCmd.ExecuteNonQuery()
 
-                ' The month column comes from the ComboBox text and must match one of the column names
-                ' above. If this insert fails, the cadastro row is undone with it.
-                oCmd.CommandText = ("INSERT INTO '" & TextBox2.Text.Replace("'", "''") & "' (ano,""" & ComboBox1.Text.Replace("""", """""") & """)  VALUES (@ano,@valor)")
-                ' A month after the current one is a reading of the year before.
-                oCmd.Parameters.AddWithValue("@ano", If(ComboBox1.Items.IndexOf(ComboBox1.Text) >= Now.Month, anopassado, anoatual))
-                oCmd.Parameters.AddWithValue("@valor", TextBox4.Text)
-                oCmd.ExecuteNonQuery()
-                transacao.Commit()
+                    ' The month column comes from the ComboBox text and must match one of the column names
+                    ' above. If this insert fails, the cadastro row is undone with it.
+                    oCmd.CommandText = ("INSERT INTO '" & TextBox2.Text.Replace("'", "''") & "' (ano,""" & ComboBox1.Text.Replace("""", """""") & """)  VALUES (@ano,@valor)")
+                    ' A month after the current one is a reading of the year before.
+                    oCmd.Parameters.AddWithValue("@ano", If(ComboBox1.Items.IndexOf(ComboBox1.Text) >= Now.Month, anopassado, anoatual))
+                    oCmd.Parameters.AddWithValue("@valor", TextBox4.Text)
+                    oCmd.ExecuteNonQuery()
+                    transacao.Commit()
 
-                oCmd.Dispose()
+                    oCmd.Dispose()
+                End Using
                 oConn.Close()
             End Using
 

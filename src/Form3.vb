@@ -165,30 +165,31 @@ Public Class Form3
 
                     ' Abre a conexão com o SQLite
                     connection.Open()
-                    ' The UPDATE and the rename stand or fall together: until Commit, closing the
-                    ' connection undoes both.
-                    Dim transacao = connection.BeginTransaction()
+                    ' The UPDATE and the rename stand or fall together: until Commit, leaving this
+                    ' Using undoes both.
+                    Using transacao = connection.BeginTransaction()
 
-                    ' Cria um comando para executar uma consulta
-                    Dim command As SQLiteCommand = connection.CreateCommand()
-                    command.CommandText = "UPDATE Cadastro SET nome = @nome, cpf =  @cpf, numero_casa =  @numero_casa WHERE id = @id"
-                    command.Parameters.AddWithValue("@nome", TextBox1.Text)
-                    command.Parameters.AddWithValue("@cpf", TextBox2.Text)
-                    command.Parameters.AddWithValue("@numero_casa", TextBox3.Text)
-                    command.Parameters.AddWithValue("@id", codigo)
-                    command.ExecuteNonQuery()
-
-                    ' Each resident's billing table is named after the CPF, so the table is renamed
-                    ' only when the CPF differs from Form1.Label5.Text.
-                    If TextBox2.Text <> Form1.Label5.Text Then
-                        command.Parameters.Clear()
-                        command.CommandText = "ALTER TABLE '" & Form1.Label5.Text.Replace("'", "''") & "' RENAME TO '" & TextBox2.Text.Replace("'", "''") & "'"
+                        ' Cria um comando para executar uma consulta
+                        Dim command As SQLiteCommand = connection.CreateCommand()
+                        command.CommandText = "UPDATE Cadastro SET nome = @nome, cpf =  @cpf, numero_casa =  @numero_casa WHERE id = @id"
+                        command.Parameters.AddWithValue("@nome", TextBox1.Text)
+                        command.Parameters.AddWithValue("@cpf", TextBox2.Text)
+                        command.Parameters.AddWithValue("@numero_casa", TextBox3.Text)
+                        command.Parameters.AddWithValue("@id", codigo)
                         command.ExecuteNonQuery()
-                    End If
-                    transacao.Commit()
 
-                    ' Fecha o comando e a conexão com o SQLite
-                    command.Dispose()
+                        ' Each resident's billing table is named after the CPF, so the table is renamed
+                        ' only when the CPF differs from Form1.Label5.Text.
+                        If TextBox2.Text <> Form1.Label5.Text Then
+                            command.Parameters.Clear()
+                            command.CommandText = "ALTER TABLE '" & Form1.Label5.Text.Replace("'", "''") & "' RENAME TO '" & TextBox2.Text.Replace("'", "''") & "'"
+                            command.ExecuteNonQuery()
+                        End If
+                        transacao.Commit()
+
+                        ' Fecha o comando e a conexão com o SQLite
+                        command.Dispose()
+                    End Using
                     connection.Close()
                 End Using
                 MsgBox("Dados alterados com sucesso.")

@@ -20,18 +20,26 @@ Public Class MoradoresTests
         Assert.That({principal.Label7.Text, principal.Label5.Text, principal.Label6.Text}, Iz.EqualTo({"2", "529.982.247-25", "7"}))
     End Sub
 
-    Private Sub Cadastrar(nome As String, cpf As String)
-        Responder(Sub() AbrirForm1().Button1.PerformClick(),
+    ''' <summary>Registers through Form2; each CPF after the first is typed anew in the same form, as after a refusal.</summary>
+    Private Sub Cadastrar(nome As String, ParamArray cpfs() As String)
+        Dim passos As New List(Of Passo) From {
             Em(Of Gerenciador_de_agua.Form2)(
                 Sub(cadastro)
                     Teclar(cadastro.TextBox1, nome)
-                    Teclar(cadastro.TextBox2, cpf)
                     Teclar(cadastro.TextBox3, "12")
                     Teclar(cadastro.TextBox4, "340")
-                End Sub),
-            Em(Of Gerenciador_de_agua.Form2)(Sub(cadastro) cadastro.Button2.PerformClick(), Function(cadastro) cadastro.Button2.Enabled),
-            Responde(DialogResult.OK),
-            Em(Of Gerenciador_de_agua.Form2)(Sub(cadastro) cadastro.Close()))
+                End Sub)}
+        For Each cpf In cpfs
+            passos.Add(Em(Of Gerenciador_de_agua.Form2)(
+                Sub(cadastro)
+                    cadastro.Button1.PerformClick()
+                    Teclar(cadastro.TextBox2, cpf)
+                End Sub))
+            passos.Add(Em(Of Gerenciador_de_agua.Form2)(Sub(cadastro) cadastro.Button2.PerformClick(), Function(cadastro) cadastro.Button2.Enabled))
+            passos.Add(Responde(DialogResult.OK))
+        Next
+        passos.Add(Em(Of Gerenciador_de_agua.Form2)(Sub(cadastro) cadastro.Close()))
+        Responder(Sub() AbrirForm1().Button1.PerformClick(), passos.ToArray())
     End Sub
 
     <Test>
@@ -49,10 +57,11 @@ Public Class MoradoresTests
     <Test>
     Public Sub CPF_repetido_e_recusado()
         Morador("Ana Lima", "529.982.247-25")
-        Cadastrar("jose batista", "52998224725")
+        Cadastrar("jose batista", "52998224725", "11144477735")
 
-        Assert.That(Mensagens, Iz.EqualTo({"CPF ja cadastrado no sistema"}))
-        Assert.That(Sql("SELECT count(*) FROM cadastro"), Iz.EqualTo(1))
+        ' The refusal leaves no lock behind: the next CPF is saved at once.
+        Assert.That(Mensagens, Iz.EqualTo({"CPF ja cadastrado no sistema", "O cadastro foi concluido com sucesso!"}))
+        Assert.That(Sql("SELECT count(*) FROM cadastro"), Iz.EqualTo(2))
     End Sub
 
     <Test>
@@ -78,6 +87,7 @@ Public Class MoradoresTests
     <Test>
     Public Sub Alterar_recusa_CPF_invalido_e_desfaz_o_que_a_tabela_impede()
         Morador("Ana Lima", "529.982.247-25")
+        Morador("Zeca Souza", "123.456.789-09")
         Sql("CREATE TABLE '111.444.777-35' (ano INTEGER)")
         Responder(Sub() AbrirForm1("Ana Lima").AlterarDadosToolStripMenuItem.PerformClick(),
             Em(Of Gerenciador_de_agua.Form3)(
@@ -93,10 +103,26 @@ Public Class MoradoresTests
                 End Sub),
             Responde(DialogResult.Yes),
             Responde(DialogResult.OK),
-            Em(Of Gerenciador_de_agua.Form3)(Sub(alterar) alterar.Close()))
+            Em(Of Gerenciador_de_agua.Form3)(
+                Sub(alterar)
+                    alterar.TextBox2.Text = "123.456.789-09"
+                    alterar.Button1.PerformClick()
+                End Sub),
+            Responde(DialogResult.Yes),
+            Responde(DialogResult.OK),
+            Em(Of Gerenciador_de_agua.Form3)(
+                Sub(alterar)
+                    alterar.TextBox2.Text = "529.982.247-25"
+                    alterar.TextBox3.Text = "8"
+                    alterar.Button1.PerformClick()
+                End Sub),
+            Responde(DialogResult.Yes),
+            Responde(DialogResult.OK))
 
-        Assert.That(Mensagens, Iz.EqualTo({"CPF invalido, verifique o numero e digite novamente", "Tem certeza que quer alterar os dados?", "Erro ao acessar o SQLite: SQL logic error" & vbLf & "there is already another table or index with this name: 111.444.777-35"}))
-        Assert.That(Sql("SELECT cpf FROM cadastro"), Iz.EqualTo("529.982.247-25"))
+        Assert.That(Mensagens, Iz.EqualTo({"CPF invalido, verifique o numero e digite novamente", "Tem certeza que quer alterar os dados?", "Erro ao acessar o SQLite: SQL logic error" & vbLf & "there is already another table or index with this name: 111.444.777-35",
+                                           "Tem certeza que quer alterar os dados?", "Erro ao acessar o SQLite: constraint failed" & vbLf & "UNIQUE constraint failed: cadastro.cpf",
+                                           "Tem certeza que quer alterar os dados?", "Dados alterados com sucesso."}))
+        Assert.That(Sql("SELECT cpf || '/' || numero_casa FROM cadastro WHERE nome = 'Ana Lima'"), Iz.EqualTo("529.982.247-25/8"))
         Assert.That(Sql("SELECT count(*) FROM sqlite_master WHERE name = '529.982.247-25'"), Iz.EqualTo(1))
     End Sub
 
